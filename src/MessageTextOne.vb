@@ -1,0 +1,11 @@
+''' <summary>
+''' Activation error whose only message is a fixed ResourceStrings text.
+''' </summary>
+Public NotInheritable Class MessageTextOne
+    Inherits ActivationException
+
+    Public Sub New()
+        MyBase.New(ResourceStrings.dy(2005399873))
+    End Sub
+
+End Class

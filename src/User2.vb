@@ -1,0 +1,10 @@
+''' <summary>
+''' A plain name-and-password pair, carried as the User of a RequestEnvelope.
+''' </summary>
+Public NotInheritable Class User2
+
+    Public Property uName As String
+
+    Public Property Password As String
+
+End Class
