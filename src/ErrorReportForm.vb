@@ -5,7 +5,7 @@ Public NotInheritable Class ErrorReportForm
     Dim m_Appname As String
     Private ReadOnly m_OnCrash As Exception
     Dim m_Version As String = ""
-    Dim pclsError As clsErrorHandler = Nothing
+    Friend pclsError As clsErrorHandler = Nothing
 
     Dim m_OverlayHandle As DevExpress.XtraSplashScreen.IOverlaySplashScreenHandle = Nothing
 

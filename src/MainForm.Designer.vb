@@ -88,7 +88,7 @@ Partial Class MainForm
         Me.TimeColumn.Caption = "Indirizzo IP"
         Me.TimeColumn.DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         Me.TimeColumn.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.TimeColumn.FieldName = "TimeStamp"
+        Me.TimeColumn.FieldName = "dataOra"
         Me.TimeColumn.MinWidth = 23
         Me.TimeColumn.Name = "QueryCmd"
         Me.TimeColumn.Visible = True
@@ -98,7 +98,7 @@ Partial Class MainForm
         'HostColumn
         '
         Me.HostColumn.Caption = "Comandi"
-        Me.HostColumn.FieldName = "Command"
+        Me.HostColumn.FieldName = "remoteHost"
         Me.HostColumn.MinWidth = 23
         Me.HostColumn.Name = "GridColumn2"
         Me.HostColumn.Visible = True
@@ -108,7 +108,7 @@ Partial Class MainForm
         'DescriptionColumn
         '
         Me.DescriptionColumn.Caption = "Descrizione"
-        Me.DescriptionColumn.FieldName = "TimeElapsed"
+        Me.DescriptionColumn.FieldName = "descrizione"
         Me.DescriptionColumn.MinWidth = 23
         Me.DescriptionColumn.Name = "GridColumn3"
         Me.DescriptionColumn.Visible = True

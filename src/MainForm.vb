@@ -431,7 +431,7 @@ Public NotInheritable Class MainForm
 
             If u Is Nothing Then
                 Return Guid.Empty
-            ElseIf u.passWord <> obj.User.hp Then
+            ElseIf u.passWord <> obj.User.Password Then
                 Return Guid.Empty
             Else
                 Return u.gid
