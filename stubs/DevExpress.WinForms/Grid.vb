@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress WinForms, written for this project (synoTro).
-' XtraGrid: the grid control shows its main view's visible columns in a DataGridView (InnerGrid)
+' XtraGrid: the grid control shows its main view's visible columns in a DataGridView
 ' bound to DataSource, a list; GridView.RefreshData shows the list's rows again.
 
 Imports System.Collections.ObjectModel
@@ -28,7 +28,7 @@ Namespace DevExpress.XtraGrid
     End Class
 
     ''' <summary>
-    ''' Shows DataSource (a list) in a read-only DataGridView, InnerGrid: one text column per
+    ''' Shows DataSource (a list) in a read-only DataGridView: one text column per
     ''' visible column of MainView (in VisibleIndex order), bound by FieldName, titled by Caption.
     ''' </summary>
     Public Class GridControl
@@ -55,13 +55,6 @@ Namespace DevExpress.XtraGrid
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
             Controls.Add(m_Grid)
         End Sub
-
-        ''' <summary>The DataGridView showing the rows.</summary>
-        Public ReadOnly Property InnerGrid As DataGridView
-            Get
-                Return m_Grid
-            End Get
-        End Property
 
         Public Property MainView As BaseView
             Get
@@ -108,8 +101,7 @@ Namespace DevExpress.XtraGrid
                 Dim cell As New DataGridViewTextBoxColumn() With {
                     .Name = column.FieldName,
                     .DataPropertyName = column.FieldName,
-                    .HeaderText = column.Caption,
-                    .Tag = column}
+                    .HeaderText = column.Caption}
                 If column.Width > 0 Then cell.Width = column.Width
                 If column.MinWidth > 1 Then cell.MinimumWidth = column.MinWidth
                 If Not String.IsNullOrEmpty(column.DisplayFormat.FormatString) Then cell.DefaultCellStyle.Format = column.DisplayFormat.FormatString
@@ -134,14 +126,6 @@ Namespace DevExpress.XtraGrid
                 ' The window is going away: nothing left to show.
             End Try
         End Sub
-
-        ''' <summary>The grid column showing a view column, or Nothing.</summary>
-        Friend Function FindGridColumn(column As GridColumn) As DataGridViewColumn
-            For Each candidate As DataGridViewColumn In m_Grid.Columns
-                If candidate.Tag Is column Then Return candidate
-            Next
-            Return Nothing
-        End Function
     End Class
 
 End Namespace
@@ -210,36 +194,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub RefreshData()
             If GridControl IsNot Nothing Then GridControl.RefreshRows()
         End Sub
-
-        ''' <summary>The number of rows shown.</summary>
-        Public ReadOnly Property RowCount As Integer
-            Get
-                If GridControl Is Nothing Then Return 0
-                Return GridControl.InnerGrid.Rows.Count
-            End Get
-        End Property
-
-        ''' <summary>The value in a row (0 = first) of a column, or Nothing.</summary>
-        Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
-            Dim cell As DataGridViewCell = FindCell(rowHandle, column)
-            If cell Is Nothing Then Return Nothing
-            Return cell.Value
-        End Function
-
-        ''' <summary>The text shown in a row (0 = first) of a column, with its display format.</summary>
-        Public Function GetRowCellDisplayText(rowHandle As Integer, column As GridColumn) As String
-            Dim cell As DataGridViewCell = FindCell(rowHandle, column)
-            If cell Is Nothing Then Return String.Empty
-            Return Convert.ToString(cell.FormattedValue)
-        End Function
-
-        Private Function FindCell(rowHandle As Integer, column As GridColumn) As DataGridViewCell
-            If GridControl Is Nothing Then Return Nothing
-            Dim gridColumn As DataGridViewColumn = GridControl.FindGridColumn(column)
-            Dim rows As DataGridViewRowCollection = GridControl.InnerGrid.Rows
-            If gridColumn Is Nothing OrElse rowHandle < 0 OrElse rowHandle >= rows.Count Then Return Nothing
-            Return rows(rowHandle).Cells(gridColumn.Index)
-        End Function
     End Class
 
 End Namespace

@@ -45,7 +45,8 @@ Public Class ErrorReportTests
                                              report.WideEdit.Text = "synotro"
                                              report.SendButton.PerformClick()
                                          End Sub)
-            Assert.Equal("supporto@example.com", handler.handleError(True))
+            Dim sentTo As String = handler.handleError(True)
+            Assert.True(sentTo = "supporto@example.com", closer.Texts())
         End Using
         Dim saved As Dictionary(Of String, String) = RegistryStore.LoadSettings(handler.applicationTitle)
         Assert.Equal("negozio", saved("Database"))

@@ -6,11 +6,9 @@ Public Class LicenceTests
 
     <Fact>
     Public Sub StartMarksTheTitleAsNotLicensedWithTheRemainingDays()
-        UseService(False)
-        Using closer As New DialogCloser(), form As New MainForm()
-            form.Show()
-            Assert.Contains(Res.errLicenseNotFound1 & "0" & Res.errLicenseNotFound2, closer.Texts())
-            Assert.EndsWith(Res.pConnetorLicenseNotValid & "0" & Res.gp1, form.Text)
+        Using service As New ServiceWindow(False)
+            Assert.Contains(Res.errLicenseNotFound1 & "0" & Res.errLicenseNotFound2, service.Closer.Texts())
+            Assert.EndsWith(Res.pConnetorLicenseNotValid & "0" & Res.gp1, service.Form.Text)
         End Using
     End Sub
 

@@ -8,88 +8,46 @@ Imports Newtonsoft.Json
 ''' </summary>
 Public Class ServiceTests
 
-    ''' <summary>
-    ''' The main window shown with auto-start on, so the service listens when it has loaded.
-    ''' </summary>
-    Private NotInheritable Class RunningService
-        Implements IDisposable
-
-        Friend ReadOnly Closer As New DialogCloser()
-        Friend ReadOnly Form As New MainForm()
-        Friend ReadOnly Port As Integer
-
-        Friend Sub New()
-            ShopData.Seed()
-            Port = UseService(True)
-            Form.Show()
-        End Sub
-
-        Friend Function Ask(verb As String, code As String) As ArticleRecord
-            Return Reader.Ask(Port, verb, code)
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Form.Close()
-            Form.Dispose()
-            Closer.Dispose()
-        End Sub
-    End Class
-
     <Fact>
     Public Sub StartAndStopOpenAndCloseTheSocket()
-        Dim port As Integer = UseService(False)
-        Using closer As New DialogCloser(), form As New MainForm()
-            form.Show()
-            Assert.Throws(Of Net.Sockets.SocketException)(Sub() Call New Net.Sockets.TcpClient("127.0.0.1", port).Dispose())
+        Using service As New ServiceWindow(False)
+            Dim form As MainForm = service.Form
+            Assert.Throws(Of Net.Sockets.SocketException)(Sub() Call New Net.Sockets.TcpClient("127.0.0.1", service.Port).Dispose())
 
             form.StartStopButton.PerformClick()
-            Assert.Equal(Res.ServerRunningLabel & "127.0.0.1" & Res.Script1 & port, form.StatusLabel.Text)
+            Assert.Equal(Res.ServerRunningLabel & "127.0.0.1" & Res.Script1 & service.Port, form.StatusLabel.Text)
             Assert.Equal(Res.BtnStartStop, form.StartStopButton.Text)
-            Call New Net.Sockets.TcpClient("127.0.0.1", port).Dispose()
+            Call New Net.Sockets.TcpClient("127.0.0.1", service.Port).Dispose()
 
             form.StartStopButton.PerformClick()
             Assert.Equal("srv indirizzo ip", form.StatusLabel.Text)
-            Assert.Throws(Of Net.Sockets.SocketException)(Sub() Call New Net.Sockets.TcpClient("127.0.0.1", port).Dispose())
-            form.Close()
+            Assert.Throws(Of Net.Sockets.SocketException)(Sub() Call New Net.Sockets.TcpClient("127.0.0.1", service.Port).Dispose())
         End Using
     End Sub
 
     <Fact>
     Public Sub StartOnABusyPortShowsTheErrorReport()
-        Dim port As Integer = UseService(False)
-        Dim busy As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, port)
-        busy.Start()
-        Try
-            Using closer As New DialogCloser(), form As New MainForm()
-                form.Show()
-                form.StartStopButton.PerformClick()
-                Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is ErrorReportForm)
-                Assert.Equal("srv indirizzo ip", form.StatusLabel.Text)
-                For Each report As Form In Application.OpenForms.OfType(Of ErrorReportForm).ToList()
-                    report.Close()
-                Next
-                form.Close()
-            End Using
-        Finally
-            busy.Stop()
-        End Try
+        Using service As New ServiceWindow(False), busy As New Net.Sockets.TcpClient()
+            busy.Client.Bind(New Net.IPEndPoint(Net.IPAddress.Loopback, service.Port))
+            busy.Client.Listen(1)
+            service.Form.StartStopButton.PerformClick()
+            Dim report As ErrorReportForm = Application.OpenForms.OfType(Of ErrorReportForm).Single()
+            report.Close()
+            Assert.Equal("srv indirizzo ip", service.Form.StatusLabel.Text)
+        End Using
     End Sub
 
     <Fact>
     Public Sub FirstStartWithoutAddressOpensTheSettings()
-        UseService(False)
-        UserSettings.SetTextSetting(String.Empty)
-        Using closer As New DialogCloser(), form As New MainForm()
-            form.Show()
-            Assert.Contains(Res.nasServerSetUpNotFound, closer.Texts())
-            Assert.Contains("SettingsForm|", closer.Texts())
-            form.Close()
+        Using service As New ServiceWindow(False, String.Empty)
+            Assert.Contains(Res.nasServerSetUpNotFound, service.Closer.Texts())
+            Assert.Contains("SettingsForm|", service.Closer.Texts())
         End Using
     End Sub
 
     <Fact>
     Public Sub LogInNeedsTheStaffPassword()
-        Using service As New RunningService()
+        Using service As New ServiceWindow(True)
             Dim reply As ArticleRecord = Reader.Ask(service.Port, Res.cmdGetBarCodeDes, "800001", "anna", "sbagliata")
             Assert.Equal(Res.txtError, reply.esito)
             Assert.Equal(Res.errLogin, reply.errDesc)
@@ -100,7 +58,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub ItemLookUpByBarcodeOrCode()
-        Using service As New RunningService()
+        Using service As New ServiceWindow(True)
             Dim one As ArticleRecord = service.Ask(Res.cmdGetBarCodeDes, "800001")
             Assert.Equal(Res.txtOK, one.esito)
             Assert.Equal("ART-1", one.idArticolo)
@@ -123,14 +81,16 @@ Public Class ServiceTests
             Assert.Equal(Res.txtError, none.esito)
             Assert.Equal(Res.barCodeNotFound & "999", none.errDesc)
 
-            Dim logged As List(Of ClsLogEntry) = CType(service.Form.LogGrid.DataSource, List(Of ClsLogEntry))
-            Assert.Contains(logged, Function(l) l.descrizione = Res.ReqItemFromBarCode & "999")
+            Dim grid As DataGridView = service.Form.LogGrid.Controls.OfType(Of DataGridView).Single()
+            PumpUntil(Function() grid.Rows.Count = 4)
+            Assert.Equal(Res.ReqItemFromBarCode & "999", grid.Rows(3).Cells("descrizione").Value)
+            Assert.Equal("127.0.0.1", CStr(grid.Rows(3).Cells("remoteHost").Value).Split(":"c)(0))
         End Using
     End Sub
 
     <Fact>
     Public Sub ReadingSessionIsStoredAndReplacedWhenSentAgain()
-        Using service As New RunningService()
+        Using service As New ServiceWindow(True)
             Dim reading As New ReadingSession With {.descrizione = "Inventario", .letture_sessione = New List(Of ReadingLine) From {
                 New ReadingLine With {.gidArticolo = ShopData.FirstItem.gid, .Quantity = 2D},
                 New ReadingLine With {.idArticolo = "ART-2", .Quantity = 1D},
@@ -153,7 +113,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub CustomerRegistrationIsStored()
-        Using service As New RunningService()
+        Using service As New ServiceWindow(True)
             Dim customer As New clsCliente With {.name = "Maria", .surName = "Rossi", .email = "maria@example.com", .mobile = "333", .birthDate = New Date(1990, 5, 1), .emailOK = True, .signature = {9, 8}}
             Assert.Equal(Res.txtOK, service.Ask(Res.cmdUploadCustomerData, JsonConvert.SerializeObject(customer)).esito)
             Dim row As cliente_registrazione = ShopData.Rows(Of cliente_registrazione)("email", "maria@example.com").Single()
@@ -170,7 +130,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub WebOrdersListAndLines()
-        Using service As New RunningService()
+        Using service As New ServiceWindow(True)
             Dim open As webOrdine
             Using s As New Session(MainForm.GetDataLayer())
                 open = New webOrdine(s) With {.gid = Guid.NewGuid(), .id = 101, .stato = 0, .nome = "Maria", .totaleIvato = 59.8D, .dataCreazione = Date.Today}

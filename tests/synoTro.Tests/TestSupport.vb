@@ -41,6 +41,24 @@ Friend Module TestEnvironment
     End Function
 
     ''' <summary>
+    ''' Runs a window's whole life on a thread of its own, for code that ends the message loop of
+    ''' the thread it runs on (Application.Run, Application.Exit).
+    ''' </summary>
+    Friend Sub OnOwnThread(action As Action)
+        Dim failure As Exception = Nothing
+        Dim window As New Threading.Thread(Sub()
+                                               Try
+                                                   action()
+                                               Catch ex As Exception
+                                                   failure = ex
+                                               End Try
+                                           End Sub)
+        window.Start()
+        window.Join()
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>
     ''' Lets the window's thread handle its messages until done is true or five seconds pass.
     ''' </summary>
     Friend Sub PumpUntil(done As Func(Of Boolean))
@@ -88,6 +106,36 @@ Friend NotInheritable Class DialogCloser
 
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Dispose()
+    End Sub
+
+End Class
+
+''' <summary>
+''' The main window shown on the test database and a free loopback port; with auto-start on, the
+''' service listens once it has loaded. Closing it at the end stops the service.
+''' </summary>
+Friend NotInheritable Class ServiceWindow
+    Implements IDisposable
+
+    Friend ReadOnly Closer As New DialogCloser()
+    Friend ReadOnly Form As New MainForm()
+    Friend ReadOnly Port As Integer
+
+    Friend Sub New(autoStart As Boolean, Optional address As String = "127.0.0.1")
+        ShopData.Seed()
+        Port = UseService(autoStart)
+        If address <> "127.0.0.1" Then UserSettings.SetTextSetting(address)
+        Form.Show()
+    End Sub
+
+    Friend Function Ask(verb As String, code As String) As ArticleRecord
+        Return Reader.Ask(Port, verb, code)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Form.Close()
+        Form.Dispose()
+        Closer.Dispose()
     End Sub
 
 End Class
