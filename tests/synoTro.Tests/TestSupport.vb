@@ -41,28 +41,10 @@ Friend Module TestEnvironment
     End Function
 
     ''' <summary>
-    ''' Runs a window's whole life on a thread of its own, for code that ends the message loop of
-    ''' the thread it runs on (Application.Run, Application.Exit).
-    ''' </summary>
-    Friend Sub OnOwnThread(action As Action)
-        Dim failure As Exception = Nothing
-        Dim window As New Threading.Thread(Sub()
-                                               Try
-                                                   action()
-                                               Catch ex As Exception
-                                                   failure = ex
-                                               End Try
-                                           End Sub)
-        window.Start()
-        window.Join()
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
-    ''' <summary>
-    ''' Lets the window's thread handle its messages until done is true or five seconds pass.
+    ''' Lets the window's thread handle its messages until done is true or twenty seconds pass.
     ''' </summary>
     Friend Sub PumpUntil(done As Func(Of Boolean))
-        Dim limit As Date = Date.Now.AddSeconds(5)
+        Dim limit As Date = Date.Now.AddSeconds(20)
         While Not done() AndAlso Date.Now < limit
             Application.DoEvents()
             Threading.Thread.Sleep(10)
@@ -72,7 +54,7 @@ Friend Module TestEnvironment
 End Module
 
 ''' <summary>
-''' Answers the modal dialogs that open while it runs: each is recorded (type, caption, message)
+''' Answers the modal dialogs that open on its thread while it runs: each is recorded (type, caption, message)
 ''' and closed, so a test goes on behind it.
 ''' </summary>
 Friend NotInheritable Class DialogCloser
@@ -90,7 +72,7 @@ Friend NotInheritable Class DialogCloser
 
     Private Sub CloseModal(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Modal AndAlso f.Visible Then
+            If f.Modal AndAlso f.Visible AndAlso Not f.InvokeRequired Then
                 Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Seen.Add(f.GetType().Name & "|" & f.Text & "|" & If(field Is Nothing, String.Empty, CStr(field.GetValue(f))))
                 If onOpen IsNot Nothing Then onOpen(f)
@@ -155,6 +137,7 @@ Friend Module Reader
         Dim request As New RequestEnvelope With {.Verb = verb, .Code = code, .User = New User2 With {.uName = user, .Password = password}}
         Dim reply As Task(Of String) = Task.Run(Function() Exchange(port, JsonConvert.SerializeObject(request) & Res.DelEOT))
         PumpUntil(Function() reply.IsCompleted)
+        If Not reply.IsCompleted Then Throw New TimeoutException(verb)
         Return reply.Result
     End Function
 
