@@ -15,16 +15,19 @@ Friend NotInheritable Class ImageTools
         End If
         Dim result As New Bitmap(CInt(b.Width / fFact), CInt(b.Height / fFact))
         result.SetResolution(72, 72)
-        Dim g As Graphics = Graphics.FromImage(result)
-        ' Transparent parts of the source end up white rather than transparent.
-        g.Clear(Color.White)
-        g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-        g.DrawImage(b, 0, 0, CInt(b.Width / fFact), CInt(b.Height / fFact))
+        Using g As Graphics = Graphics.FromImage(result)
+            ' Transparent parts of the source end up white rather than transparent.
+            g.Clear(Color.White)
+            g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+            g.DrawImage(b, 0, 0, CInt(b.Width / fFact), CInt(b.Height / fFact))
+        End Using
         Return CType(result, Bitmap)
     End Function
 
     Friend Shared Function ResizeImage(ByVal sFilename As String, ByVal nWidth As Integer) As Bitmap
-        Return ResizeImage(New Bitmap(sFilename), nWidth)
+        Using b As New Bitmap(sFilename)
+            Return ResizeImage(b, nWidth)
+        End Using
     End Function
 
     Friend Shared Function GetImageFormat(ByVal sFilename As String) As System.Drawing.Imaging.ImageFormat

@@ -149,6 +149,8 @@ Public NotInheritable Class MainForm
                     Try
                         Dim buffer(1024) As Byte
                         Dim nByteLetti As Integer = 0
+                        Dim decoder As Decoder = Encoding.UTF8.GetDecoder()
+                        Dim chars(buffer.Length) As Char
 
                         Dim incomingSB As New StringBuilder()
 
@@ -158,13 +160,13 @@ Public NotInheritable Class MainForm
                             If nByteLetti <= 0 Then
                                 Exit Try
                             End If
-                            incomingSB.Append(Encoding.UTF8.GetString(buffer, 0, nByteLetti))
+                            incomingSB.Append(chars, 0, decoder.GetChars(buffer, 0, nByteLetti, chars, 0))
                         Loop While incomingSB.ToString.IndexOf(My.Resources.DelEOT) < 0
 
                         Dim idStr As String = incomingSB.ToString.Replace(My.Resources.DelEOT, String.Empty)
                         Dim request As RequestEnvelope = Nothing
                         Try
-                            request = JsonConvert.DeserializeObject(Of RequestEnvelope)(idStr)
+                            request = If(JsonConvert.DeserializeObject(Of RequestEnvelope)(idStr), New RequestEnvelope)
                         Catch ex As Exception
                             RaiseEvent LogMsg(client.Client.RemoteEndPoint.ToString, My.Resources.errUnknowCmd)
                             Dim clsEH As New synoTro.clsErrorHandler(My.Resources.errServerJson, ex, My.Resources.errDeserilizeFrom) With {.Log = idStr}
@@ -354,8 +356,8 @@ Public NotInheritable Class MainForm
                 Try
                     nuovaLettura.Save()
 
-                Catch
-
+                Catch ex As Exception
+                    Return JsonConvert.SerializeObject(New ArticleRecord With {.esito = My.Resources.txtError, .errDesc = ex.Message})
                 End Try
             Next
 
@@ -415,15 +417,13 @@ Public NotInheritable Class MainForm
                     u = usol.FindObject(Of staff)(CriteriaOperator.Parse(My.Resources.filter_sCode, obj.User.uName))
                 Else
                     'CODE NON VALIDO
-                    Dim clsEH As New synoTro.clsErrorHandler(My.Resources.errWrongJson, Nothing) With {.Log = obj.User.uName}
+                    Dim clsEH As New synoTro.clsErrorHandler(My.Resources.errWrongJson, Nothing) With {.Log = JsonConvert.SerializeObject(obj)}
                     clsEH.handleErrorSilently()
                     Return Guid.Empty
                 End If
             Catch
-                Using ldat As ThreadSafeDataLayer = GetDataLayer()
-                    Using Sessione As New Session(ldat)
-                        u = Sessione.FindObject(Of staff)(CriteriaOperator.Parse(My.Resources.filter_sCode, obj.User.uName))
-                    End Using
+                Using Sessione As New Session(GetDataLayer())
+                    u = Sessione.FindObject(Of staff)(CriteriaOperator.Parse(My.Resources.filter_sCode, obj.User.uName))
                 End Using
 
 
@@ -441,7 +441,7 @@ Public NotInheritable Class MainForm
 
     Private Function GetItemDataFromBarcodeJSON(bcode As String) As String
         Dim rr As New ArticleRecord
-        Using ldat As ThreadSafeDataLayer = GetDataLayer()
+        Dim ldat As ThreadSafeDataLayer = GetDataLayer()
 
             Using Sessione As New Session(ldat)
                 Using lcol As New XPCollection(Of cab)(Sessione)
@@ -494,7 +494,6 @@ Public NotInheritable Class MainForm
                     End If
                 End Using
             End Using
-        End Using
         If rr Is Nothing Then
             Return String.Empty
         Else
@@ -656,9 +655,8 @@ Public NotInheritable Class MainForm
                 lne.remoteHost = p0
                 lne.descrizione = p1
                 logEntries.Add(lne)
-
+                LogView.RefreshData()
             End If
-            LogView.RefreshData()
         Catch
         End Try
     End Sub

@@ -23,7 +23,8 @@ Public NotInheritable Class SingleInstanceGuard
     End Function
 
     ''' <summary>
-    ''' Matches other processes by name and full exe path, skipping any without a main window.
+    ''' Matches other processes by name and full exe path, skipping any without a main window or
+    ''' whose module can't be read.
     ''' Returns Zero when none matches.
     ''' </summary>
     Friend Shared Function FindExistingWindowHandle() As IntPtr
@@ -33,10 +34,14 @@ Public NotInheritable Class SingleInstanceGuard
         current = Process.GetCurrentProcess()
 
         For Each proc In Process.GetProcessesByName(current.ProcessName)
-            If proc.Id <> current.Id AndAlso proc.MainModule.FileName = current.MainModule.FileName AndAlso proc.MainWindowHandle <> IntPtr.Zero Then
-                handle = proc.MainWindowHandle
-                Exit For
-            End If
+            Try
+                If proc.Id <> current.Id AndAlso proc.MainModule.FileName = current.MainModule.FileName AndAlso proc.MainWindowHandle <> IntPtr.Zero Then
+                    handle = proc.MainWindowHandle
+                    Exit For
+                End If
+            Catch ex As System.ComponentModel.Win32Exception
+                ' Another user's or another bitness's process: its module can't be read, so it isn't this copy.
+            End Try
         Next
 
         Return handle

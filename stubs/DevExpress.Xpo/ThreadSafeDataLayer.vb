@@ -13,6 +13,7 @@ Namespace DevExpress.Xpo
         Implements IDisposable
 
         Private ReadOnly store As NpgsqlDataStore
+        Private disposed As Boolean
 
         Public Sub New(dictionary As XPDictionary, provider As IDataStore)
             store = TryCast(provider, NpgsqlDataStore)
@@ -25,11 +26,13 @@ Namespace DevExpress.Xpo
         Public ReadOnly Property Dictionary As XPDictionary
 
         Friend Function OpenConnection() As NpgsqlConnection
+            If disposed Then Throw New ObjectDisposedException(NameOf(ThreadSafeDataLayer))
             Return store.OpenConnection()
         End Function
 
-        ''' <summary>Does nothing: the program disposes the shared layer and goes on using it.</summary>
+        ''' <summary>After this the layer opens no more connections.</summary>
         Public Sub Dispose() Implements IDisposable.Dispose
+            disposed = True
         End Sub
 
     End Class

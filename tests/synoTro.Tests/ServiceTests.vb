@@ -53,6 +53,8 @@ Public Class ServiceTests
             Assert.Equal(Res.errLogin, reply.errDesc)
             reply = Reader.Ask(service.Port, Res.cmdGetBarCodeDes, "800001", "nessuno", "pw")
             Assert.Equal(Res.errLogin, reply.errDesc)
+            reply = Reader.Ask(service.Port, Res.cmdGetBarCodeDes, "800001", Nothing, Nothing)
+            Assert.Equal(Res.errLogin, reply.errDesc)
         End Using
     End Sub
 
@@ -123,6 +125,10 @@ Public Class ServiceTests
             Assert.True(row.emailOK)
             Assert.False(row.mobileOK)
             Assert.Equal(New Byte() {9, 8}, row.firma)
+
+            customer = New clsCliente With {.name = "Niccolò", .email = "niccolo@example.com"}
+            service.Ask(Res.cmdUploadCustomerData, JsonConvert.SerializeObject(customer))
+            Assert.Equal("Niccolò", ShopData.Rows(Of cliente_registrazione)("email", "niccolo@example.com").Single().nome)
 
             Assert.Equal(Res.txtError, service.Ask(Res.cmdUploadCustomerData, "non json").esito)
         End Using

@@ -124,8 +124,9 @@ End Class
 
 ''' <summary>
 ''' Speaks to the service as a hand-held reader does: a JSON request ended by the end-of-transmission
-''' character; the reply is an 8-byte length and then JSON. The window's messages are handled while
-''' waiting, since the service logs each request on the window's thread.
+''' character; the reply is an 8-byte length and then JSON. A request without user leaves User out.
+''' The window's messages are handled while waiting, since the service logs each request on the
+''' window's thread.
 ''' </summary>
 Friend Module Reader
 
@@ -134,7 +135,7 @@ Friend Module Reader
     End Function
 
     Friend Function AskText(port As Integer, verb As String, code As String, user As String, password As String) As String
-        Dim request As New RequestEnvelope With {.Verb = verb, .Code = code, .User = New User2 With {.uName = user, .Password = password}}
+        Dim request As New RequestEnvelope With {.Verb = verb, .Code = code, .User = If(user Is Nothing, Nothing, New User2 With {.uName = user, .Password = password})}
         Dim reply As Task(Of String) = Task.Run(Function() Exchange(port, JsonConvert.SerializeObject(request) & Res.DelEOT))
         PumpUntil(Function() reply.IsCompleted)
         If Not reply.IsCompleted Then Throw New TimeoutException(verb)
@@ -145,7 +146,11 @@ Friend Module Reader
         Using client As New TcpClient("127.0.0.1", port)
             Dim stream As NetworkStream = client.GetStream()
             Dim bytes As Byte() = Encoding.UTF8.GetBytes(text)
-            stream.Write(bytes, 0, bytes.Length)
+            ' As over a slow link, the first multi-byte character arrives split between two reads.
+            Dim split As Integer = Array.FindIndex(bytes, Function(b) b >= &HC0) + 1
+            stream.Write(bytes, 0, split)
+            Threading.Thread.Sleep(If(split > 0, 300, 0))
+            stream.Write(bytes, split, bytes.Length - split)
             Dim length As Long = BitConverter.ToInt64(ReadAll(stream, 8), 0)
             Return Encoding.UTF8.GetString(ReadAll(stream, CInt(length)))
         End Using
