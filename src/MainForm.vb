@@ -33,7 +33,7 @@ Public NotInheritable Class MainForm
             End Try
         End If
         If (IO.File.Exists(lockerFilename)) Then
-            DevExpress.XtraEditors.XtraMessageBox.Show(My.Resources.errAnotherInstance, MyProjectGroups.GetSecondInstance().Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            DevExpress.XtraEditors.XtraMessageBox.Show(My.Resources.errAnotherInstance, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
             SingleInstanceGuard.ActivateExistingInstance()
             Environment.Exit(0)
         Else
@@ -75,7 +75,7 @@ Public NotInheritable Class MainForm
     End Sub
 
     Private Sub UpdateTitle()
-        Text = String.Format(My.Resources.TitleConnectorWindowString, MyProjectGroups.GetSecondInstance().Info.Title, MyProjectGroups.GetSecondInstance().Info.Version.Major, MyProjectGroups.GetSecondInstance().Info.Version.Minor, MyProjectGroups.GetSecondInstance().Info.Version.Build, MyProjectGroups.GetSecondInstance().Info.CompanyName)
+        Text = String.Format(My.Resources.TitleConnectorWindowString, My.Application.Info.Title, My.Application.Info.Version.Major, My.Application.Info.Version.Minor, My.Application.Info.Version.Build, My.Application.Info.CompanyName)
     End Sub
 
     Private Sub ToggleServer()

@@ -1,6 +1,6 @@
 /*
  * TurboActivate.c - a stand-in for the native TurboActivate licence library,
- * written for synoTro from the callers in src/bcyE5RwOg.vb (ProductActivator).
+ * written for synoTro from the callers in src/ProductActivator.vb.
  *
  * It stands for the licence server too, and it ALWAYS REFUSES: no product key
  * is accepted or saved, nothing is ever activated, no trial is started or
