@@ -34,7 +34,7 @@ Public NotInheritable Class AssemblyLoader
         Using resourceStream
             ' A missing resource throws before anything is written to disk.
             If resourceStream Is Nothing Then
-                Throw New Exception(resourceName & Convert.ToString(ResourceStrings.dy(2005400556)))
+                Throw New Exception(resourceName & ResourceStrings.dy(2005400556))
             End If
 
             ' Length is cast to Integer, so the whole resource is held in one array.

@@ -21,7 +21,7 @@ Friend NotInheritable Class ImageTools
             g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             g.DrawImage(b, 0, 0, CInt(b.Width / fFact), CInt(b.Height / fFact))
         End Using
-        Return CType(result, Bitmap)
+        Return result
     End Function
 
     Friend Shared Function ResizeImage(ByVal sFilename As String, ByVal nWidth As Integer) As Bitmap

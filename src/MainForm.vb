@@ -281,9 +281,7 @@ Public NotInheritable Class MainForm
 
         Dim v As sessioneLettura = Nothing
         Dim laSessione As Session
-        Dim ldatS As ThreadSafeDataLayer =
-                GetDataLayer()
-        laSessione = New Session(ldatS)
+        laSessione = New Session(GetDataLayer())
 
         Try
 
@@ -379,9 +377,7 @@ Public NotInheritable Class MainForm
         If cc Is Nothing Then
             Return JsonConvert.SerializeObject(New ArticleRecord With {.esito = My.Resources.txtError})
         Else
-            Dim ldat As ThreadSafeDataLayer
-            ldat = GetDataLayer()
-            Dim laSessione As Session = New Session(ldat)
+            Dim laSessione As Session = New Session(GetDataLayer())
             Try
 
                 Dim cls As New cliente_registrazione(laSessione) With {
@@ -441,9 +437,8 @@ Public NotInheritable Class MainForm
 
     Private Function GetItemDataFromBarcodeJSON(bcode As String) As String
         Dim rr As New ArticleRecord
-        Dim ldat As ThreadSafeDataLayer = GetDataLayer()
 
-            Using Sessione As New Session(ldat)
+            Using Sessione As New Session(GetDataLayer())
                 Using lcol As New XPCollection(Of cab)(Sessione)
                     lcol.Criteria = CriteriaOperator.Parse(My.Resources.filter_bCode_like, bcode)
                     If lcol.Count = 0 Then
