@@ -58,14 +58,14 @@ Public NotInheritable Class MainForm
 
         End Try
 
-        If String.IsNullOrWhiteSpace(UserSettings.GetTextSetting()) Then
+        If String.IsNullOrWhiteSpace(UserSettings.GetServerAddress()) Then
             DevExpress.XtraEditors.XtraMessageBox.Show(My.Resources.nasServerSetUpNotFound, My.Resources.gp1, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Using f As New SettingsForm
                 f.ShowDialog(Me)
             End Using
         End If
 
-        If (UserSettings.GetFlagSetting()) Then
+        If (UserSettings.GetAutoStart()) Then
             StartStopButton.PerformClick()
         End If
     End Sub
@@ -95,20 +95,20 @@ Public NotInheritable Class MainForm
 
                 Dim srvIPAddressStr As String
 
-                srvIPAddressStr = UserSettings.GetTextSetting()
+                srvIPAddressStr = UserSettings.GetServerAddress()
                 If String.IsNullOrWhiteSpace(srvIPAddressStr) Then
                     srvIPAddressStr = My.Resources.ipAnyAddres
                 End If
                 Dim srvIPAddress As IPAddress = IPAddress.Parse(srvIPAddressStr)
 
-                listener = New TcpListener(srvIPAddress, UserSettings.GetNumberSetting())
+                listener = New TcpListener(srvIPAddress, UserSettings.GetServerPort())
                 listener.Start()
                 Dim myThread As New Thread(AddressOf ListenLoop)
                 myThread.Start()
                 serverRunning = True
                 StartStopButton.Text = My.Resources.BtnStartStop
                 StartStopButton.ImageOptions.SvgImage = My.Resources.pause
-                StatusLabel.Text = My.Resources.ServerRunningLabel & UserSettings.GetTextSetting() & My.Resources.Script1 & UserSettings.GetNumberSetting()
+                StatusLabel.Text = My.Resources.ServerRunningLabel & UserSettings.GetServerAddress() & My.Resources.Script1 & UserSettings.GetServerPort()
 
             Catch ex As SocketException
                 Dim clsEH As New synoTro.clsErrorHandler(My.Resources.lblErrorTitle, ex, My.Resources.lblErrorInitConnection)
@@ -502,7 +502,7 @@ Public NotInheritable Class MainForm
         Using Sessione As New Session(GetDataLayer())
 
             Using lcol As New XPCollection(Of webOrdine)(Sessione)
-                Dim stRec As String = UserSettings.GetLabelSetting()
+                Dim stRec As String = UserSettings.GetWebOrderStates()
                 Dim vStatOrd() As Integer = {0, 2}
                 If Not String.IsNullOrWhiteSpace(stRec) Then
 

@@ -7,7 +7,7 @@ Imports CALTEVEX.COM.dati
 Public NotInheritable Class SettingsForm
 
   Private Sub SettingsForm_Load(sender As Object, e As EventArgs) Handles Me.Load
-    Dim hostName As String = UserSettings.GetTextSetting()
+    Dim hostName As String = UserSettings.GetServerAddress()
 
     ' With no saved value, the first local IPv4 address is used, and no message is shown if none
     ' is found.
@@ -17,11 +17,11 @@ Public NotInheritable Class SettingsForm
       IpAddressEdit.Text = hostName
     End If
 
-    StartupToggle.IsOn = UserSettings.GetFlagSetting()
+    StartupToggle.IsOn = UserSettings.GetAutoStart()
 
-    PortSpin.EditValue = UserSettings.GetNumberSetting()
+    PortSpin.EditValue = UserSettings.GetServerPort()
 
-    FeatureComboBox.EditValue = UserSettings.GetLabelSetting()
+    FeatureComboBox.EditValue = UserSettings.GetWebOrderStates()
 
     ' Applies the loaded value so the check marks match it.
     FeatureComboBox.RefreshEditValue()
@@ -125,10 +125,10 @@ Public NotInheritable Class SettingsForm
   End Function
 
   Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
-    UserSettings.SetTextSetting(IpAddressEdit.Text)
-    UserSettings.SetNumberSetting(Convert.ToInt32(PortSpin.EditValue))
-    UserSettings.SetFlagSetting(StartupToggle.IsOn)
-    UserSettings.SetLabelSetting(CStr(FeatureComboBox.EditValue))
+    UserSettings.SetServerAddress(IpAddressEdit.Text)
+    UserSettings.SetServerPort(Convert.ToInt32(PortSpin.EditValue))
+    UserSettings.SetAutoStart(StartupToggle.IsOn)
+    UserSettings.SetWebOrderStates(CStr(FeatureComboBox.EditValue))
 
     ' Setting the result closes the dialog, but only after all four values are saved.
     Me.DialogResult = DialogResult.OK

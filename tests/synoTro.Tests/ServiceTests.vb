@@ -146,14 +146,14 @@ Public Class ServiceTests
                 Call New webOrdineRig(s) With {.gid = Guid.NewGuid(), .sku = "ART-1", .qta = 2D, .idArticolo = ShopData.FirstItem, .webOrdine = open}.Save()
             End Using
 
-            UserSettings.SetLabelSetting(String.Empty)
+            UserSettings.SetWebOrderStates(String.Empty)
             Dim list As ArticleRecord = service.Ask(Res.cmdGetWebOrderList, String.Empty)
             Assert.Equal(Res.txtOK, list.esito)
             Dim orders As List(Of Order) = JsonConvert.DeserializeObject(Of List(Of Order))(list.list)
             Assert.Equal({"101"}, orders.Select(Function(o) o.id))
             Assert.Equal(open.gid, orders(0).Key)
 
-            UserSettings.SetLabelSetting("0, 5")
+            UserSettings.SetWebOrderStates("0, 5")
             orders = JsonConvert.DeserializeObject(Of List(Of Order))(service.Ask(Res.cmdGetWebOrderList, String.Empty).list)
             Assert.Equal({"101", "103"}, orders.Select(Function(o) o.id))
 

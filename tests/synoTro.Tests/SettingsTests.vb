@@ -19,7 +19,7 @@ Public Class SettingsTests
             form.FeatureComboBox.EditValue = "0, 2"
             form.OkButton.PerformClick()
         End Using
-        Assert.Equal("0, 2", UserSettings.GetLabelSetting())
+        Assert.Equal("0, 2", UserSettings.GetWebOrderStates())
         Using closer As New DialogCloser(), form As New SettingsForm()
             form.Show()
             Assert.Equal("127.0.0.1", form.IpAddressEdit.Text)

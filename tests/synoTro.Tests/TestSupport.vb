@@ -34,9 +34,9 @@ Friend Module TestEnvironment
         probe.Start()
         Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
-        UserSettings.SetTextSetting("127.0.0.1")
-        UserSettings.SetNumberSetting(port)
-        UserSettings.SetFlagSetting(autoStart)
+        UserSettings.SetServerAddress("127.0.0.1")
+        UserSettings.SetServerPort(port)
+        UserSettings.SetAutoStart(autoStart)
         Return port
     End Function
 
@@ -106,7 +106,7 @@ Friend NotInheritable Class ServiceWindow
     Friend Sub New(autoStart As Boolean, Optional address As String = "127.0.0.1")
         ShopData.Seed()
         Port = UseService(autoStart)
-        If address <> "127.0.0.1" Then UserSettings.SetTextSetting(address)
+        If address <> "127.0.0.1" Then UserSettings.SetServerAddress(address)
         Form.Show()
     End Sub
 
