@@ -18,8 +18,8 @@ Public NotInheritable Class MainForm
     Private lockFile As FileStream = Nothing
     Private Shared dataLayer As ThreadSafeDataLayer
 
-    Private Delegate Sub LogCallback(p0 As String, p1 As String)
-    Private Delegate Sub LogHandler(p0 As String, p1 As String)
+    Private Delegate Sub LogCallback(remoteHost As String, description As String)
+    Private Delegate Sub LogHandler(remoteHost As String, description As String)
 
     Public Sub New()
         InitializeComponent()
@@ -174,7 +174,7 @@ Public NotInheritable Class MainForm
                             Exit Sub
                         End Try
 
-                        Dim buffer2 As String = String.Empty
+                        Dim replyJson As String = String.Empty
                         Dim usrId As Guid = Guid.Empty
                         Try
                             usrId = GetUserGuidFromLogin(request)
@@ -188,18 +188,18 @@ Public NotInheritable Class MainForm
                         If usrId = Guid.Empty Then
                             RaiseEvent LogMsg(client.Client.RemoteEndPoint.ToString, My.Resources.errLogin)
                             Dim reply As New ArticleRecord With {.esito = My.Resources.txtError, .errDesc = My.Resources.errLogin}
-                            buffer2 = JsonConvert.SerializeObject(reply)
+                            replyJson = JsonConvert.SerializeObject(reply)
                         End If
                         Select Case request.Verb
                             Case My.Resources.cmdGetBarCodeDes
                                 If usrId <> Guid.Empty Then
-                                    buffer2 = GetItemDataFromBarcodeJSON(request.Code)
+                                    replyJson = GetItemDataFromBarcodeJSON(request.Code)
 
                                     RaiseEvent LogMsg(client.Client.RemoteEndPoint.ToString, My.Resources.ReqItemFromBarCode & request.Code)
                                 End If
                             Case My.Resources.cmdUploadSessionData
                                 If usrId <> Guid.Empty Then
-                                    buffer2 = SetSessionCounting(request)
+                                    replyJson = SetSessionCounting(request)
 
                                     RaiseEvent LogMsg(client.Client.RemoteEndPoint.ToString, My.Resources.ReqUploadSessionCounted)
                                 End If
@@ -208,12 +208,12 @@ Public NotInheritable Class MainForm
                                     RaiseEvent LogMsg(client.Client.RemoteEndPoint.ToString, My.Resources.ReqUploadCustomer)
 
                                     Try
-                                        buffer2 = SetCustomerJson(request)
+                                        replyJson = SetCustomerJson(request)
                                     Catch ex As Exception
                                         Dim clsEH As New synoTro.clsErrorHandler(My.Resources.errServerJson, ex, My.Resources.errDeserilizeFrom)
                                         clsEH.handleErrorSilently()
 
-                                        buffer2 = JsonConvert.SerializeObject(New ArticleRecord With {.esito = My.Resources.txtError, .errDesc = My.Resources.errWhileSavingClientRegistration})
+                                        replyJson = JsonConvert.SerializeObject(New ArticleRecord With {.esito = My.Resources.txtError, .errDesc = My.Resources.errWhileSavingClientRegistration})
                                         AddLogEntry(My.Resources.NewServerData, My.Resources.errWhileSavingClientRegistration)
                                     End Try
 
@@ -223,12 +223,12 @@ Public NotInheritable Class MainForm
                                     RaiseEvent LogMsg(client.Client.RemoteEndPoint.ToString, My.Resources.ReqDowloadWebOrderList)
 
                                     Try
-                                        buffer2 = GetWebOrderList()
+                                        replyJson = GetWebOrderList()
                                     Catch ex As Exception
                                         Dim clsEH As New synoTro.clsErrorHandler(My.Resources.errServerJson, ex, My.Resources.errDeserilizeFrom)
                                         clsEH.handleErrorSilently()
 
-                                        buffer2 = JsonConvert.SerializeObject(New ArticleRecord With {.esito = My.Resources.txtError, .errDesc = My.Resources.errWhileReadingWebOrder})
+                                        replyJson = JsonConvert.SerializeObject(New ArticleRecord With {.esito = My.Resources.txtError, .errDesc = My.Resources.errWhileReadingWebOrder})
                                         AddLogEntry(My.Resources.NewServerData, My.Resources.errWhileReadingWebOrder)
                                     End Try
 
@@ -238,19 +238,19 @@ Public NotInheritable Class MainForm
                                     RaiseEvent LogMsg(client.Client.RemoteEndPoint.ToString, My.Resources.ReqDowloadDDTDetail)
 
                                     Try
-                                        buffer2 = GetWebOrderDetail(request.Code)
+                                        replyJson = GetWebOrderDetail(request.Code)
                                     Catch ex As Exception
                                         Dim clsEH As New synoTro.clsErrorHandler(My.Resources.errServerJson, ex, My.Resources.errDeserilizeFrom)
                                         clsEH.handleErrorSilently()
 
-                                        buffer2 = JsonConvert.SerializeObject(New ArticleRecord With {.esito = My.Resources.txtError, .errDesc = My.Resources.errWhileReadingWebOrder})
+                                        replyJson = JsonConvert.SerializeObject(New ArticleRecord With {.esito = My.Resources.txtError, .errDesc = My.Resources.errWhileReadingWebOrder})
                                         AddLogEntry(My.Resources.NewServerData, My.Resources.errWhileReadingWebOrder)
                                     End Try
 
                                 End If
                         End Select
 
-                        Dim payload1 As Byte() = Encoding.UTF8.GetBytes(buffer2)
+                        Dim payload1 As Byte() = Encoding.UTF8.GetBytes(replyJson)
                         Dim payloadLenght = BitConverter.GetBytes(CLng(payload1.Length))
                         Dim payload(payload1.Length + payloadLenght.Length - 1) As Byte
 
@@ -640,15 +640,15 @@ Public NotInheritable Class MainForm
         End Using
     End Sub
 
-    Private Sub AddLogEntry(p0 As String, p1 As String) Handles Me.LogMsg
+    Private Sub AddLogEntry(remoteHost As String, description As String) Handles Me.LogMsg
         Try
             If InvokeRequired Then
-                Invoke(New LogCallback(AddressOf AddLogEntry), New Object() {p0, p1})
+                Invoke(New LogCallback(AddressOf AddLogEntry), New Object() {remoteHost, description})
             Else
 
                 Dim lne As New synoTro.ClsLogEntry
-                lne.remoteHost = p0
-                lne.descrizione = p1
+                lne.remoteHost = remoteHost
+                lne.descrizione = description
                 logEntries.Add(lne)
                 LogView.RefreshData()
             End If
