@@ -25,9 +25,9 @@ Partial Class ErrorReportForm
         Me.HeaderLabelItem = New DevExpress.XtraLayout.SimpleLabelItem()
         Me.DescriptionLabelItem = New DevExpress.XtraLayout.SimpleLabelItem()
         Me.InstructionLabelItem = New DevExpress.XtraLayout.SimpleLabelItem()
-        Me.TopLeftEdit = New DevExpress.XtraEditors.TextEdit()
-        Me.TopRightEdit = New DevExpress.XtraEditors.TextEdit()
-        Me.WideEdit = New DevExpress.XtraEditors.TextEdit()
+        Me.HostEdit = New DevExpress.XtraEditors.TextEdit()
+        Me.PortEdit = New DevExpress.XtraEditors.TextEdit()
+        Me.DatabaseEdit = New DevExpress.XtraEditors.TextEdit()
         Me.chkAdvancedMode = New DevExpress.XtraEditors.CheckEdit()
         Me.edtErrorMessage = New DevExpress.XtraEditors.MemoEdit()
         Me.SendButton = New DevExpress.XtraEditors.SimpleButton()
@@ -38,9 +38,9 @@ Partial Class ErrorReportForm
         Me.ResultTabPage = New DevExpress.XtraTab.XtraTabPage()
         Me.DetailsLayout = New DevExpress.XtraLayout.LayoutControl()
         Me.DetailsRootGroup = New DevExpress.XtraLayout.LayoutControlGroup()
-        Me.TopLeftEditItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.TopRightEditItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.WideEditItem = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.HostEditItem = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.PortEditItem = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.DatabaseEditItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.RememberCheckItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.DetailsMemoItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.ResultLayout = New DevExpress.XtraLayout.LayoutControl()
@@ -77,9 +77,9 @@ Partial Class ErrorReportForm
         CType(Me.HeaderLabelItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DescriptionLabelItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.InstructionLabelItem, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TopLeftEdit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TopRightEdit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.WideEdit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.HostEdit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PortEdit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DatabaseEdit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.chkAdvancedMode.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.edtErrorMessage.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.MainTabs, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -90,9 +90,9 @@ Partial Class ErrorReportForm
         CType(Me.DetailsLayout, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.DetailsLayout.SuspendLayout()
         CType(Me.DetailsRootGroup, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TopLeftEditItem, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TopRightEditItem, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.WideEditItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.HostEditItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PortEditItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DatabaseEditItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RememberCheckItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DetailsMemoItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ResultLayout, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -190,35 +190,35 @@ Partial Class ErrorReportForm
         Me.InstructionLabelItem.Text = "Configurazione azienda"
         Me.InstructionLabelItem.TextSize = New System.Drawing.Size(193, 21)
         '
-        'TopLeftEdit
+        'HostEdit
         '
-        Me.TopLeftEdit.Location = New System.Drawing.Point(12, 12)
-        Me.TopLeftEdit.Name = "pnHost"
-        Me.TopLeftEdit.Properties.AdvancedModeOptions.Label = "Host"
-        Me.TopLeftEdit.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
-        Me.TopLeftEdit.Size = New System.Drawing.Size(367, 42)
-        Me.TopLeftEdit.StyleController = Me.DetailsLayout
-        Me.TopLeftEdit.TabIndex = 4
+        Me.HostEdit.Location = New System.Drawing.Point(12, 12)
+        Me.HostEdit.Name = "pnHost"
+        Me.HostEdit.Properties.AdvancedModeOptions.Label = "Host"
+        Me.HostEdit.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
+        Me.HostEdit.Size = New System.Drawing.Size(367, 42)
+        Me.HostEdit.StyleController = Me.DetailsLayout
+        Me.HostEdit.TabIndex = 4
         '
-        'TopRightEdit
+        'PortEdit
         '
-        Me.TopRightEdit.Location = New System.Drawing.Point(383, 12)
-        Me.TopRightEdit.Name = "pnPorta"
-        Me.TopRightEdit.Properties.AdvancedModeOptions.Label = "Porta"
-        Me.TopRightEdit.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
-        Me.TopRightEdit.Size = New System.Drawing.Size(368, 42)
-        Me.TopRightEdit.StyleController = Me.DetailsLayout
-        Me.TopRightEdit.TabIndex = 5
+        Me.PortEdit.Location = New System.Drawing.Point(383, 12)
+        Me.PortEdit.Name = "pnPorta"
+        Me.PortEdit.Properties.AdvancedModeOptions.Label = "Porta"
+        Me.PortEdit.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
+        Me.PortEdit.Size = New System.Drawing.Size(368, 42)
+        Me.PortEdit.StyleController = Me.DetailsLayout
+        Me.PortEdit.TabIndex = 5
         '
-        'WideEdit
+        'DatabaseEdit
         '
-        Me.WideEdit.Location = New System.Drawing.Point(12, 58)
-        Me.WideEdit.Name = "pnDatabase"
-        Me.WideEdit.Properties.AdvancedModeOptions.Label = "Database"
-        Me.WideEdit.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
-        Me.WideEdit.Size = New System.Drawing.Size(739, 42)
-        Me.WideEdit.StyleController = Me.DetailsLayout
-        Me.WideEdit.TabIndex = 6
+        Me.DatabaseEdit.Location = New System.Drawing.Point(12, 58)
+        Me.DatabaseEdit.Name = "pnDatabase"
+        Me.DatabaseEdit.Properties.AdvancedModeOptions.Label = "Database"
+        Me.DatabaseEdit.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
+        Me.DatabaseEdit.Size = New System.Drawing.Size(739, 42)
+        Me.DatabaseEdit.StyleController = Me.DetailsLayout
+        Me.DatabaseEdit.TabIndex = 6
         '
         'chkAdvancedMode
         '
@@ -299,9 +299,9 @@ Partial Class ErrorReportForm
         Me.DetailsLayout.Controls.Add(Me.chkAdvancedMode)
         Me.DetailsLayout.Controls.Add(Me.SendButton)
         Me.DetailsLayout.Controls.Add(Me.CancelButton)
-        Me.DetailsLayout.Controls.Add(Me.WideEdit)
-        Me.DetailsLayout.Controls.Add(Me.TopRightEdit)
-        Me.DetailsLayout.Controls.Add(Me.TopLeftEdit)
+        Me.DetailsLayout.Controls.Add(Me.DatabaseEdit)
+        Me.DetailsLayout.Controls.Add(Me.PortEdit)
+        Me.DetailsLayout.Controls.Add(Me.HostEdit)
         Me.DetailsLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DetailsLayout.Location = New System.Drawing.Point(0, 0)
         Me.DetailsLayout.Name = "LayoutControl2"
@@ -314,37 +314,37 @@ Partial Class ErrorReportForm
         '
         Me.DetailsRootGroup.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
         Me.DetailsRootGroup.GroupBordersVisible = False
-        Me.DetailsRootGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.TopLeftEditItem, Me.TopRightEditItem, Me.WideEditItem, Me.RememberCheckItem, Me.DetailsMemoItem, Me.CancelButtonItem, Me.SendButtonItem})
+        Me.DetailsRootGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.HostEditItem, Me.PortEditItem, Me.DatabaseEditItem, Me.RememberCheckItem, Me.DetailsMemoItem, Me.CancelButtonItem, Me.SendButtonItem})
         Me.DetailsRootGroup.Name = "Root"
         Me.DetailsRootGroup.Size = New System.Drawing.Size(763, 323)
         Me.DetailsRootGroup.TextVisible = False
         '
-        'TopLeftEditItem
+        'HostEditItem
         '
-        Me.TopLeftEditItem.Control = Me.TopLeftEdit
-        Me.TopLeftEditItem.Location = New System.Drawing.Point(0, 0)
-        Me.TopLeftEditItem.Name = "qEmail"
-        Me.TopLeftEditItem.Size = New System.Drawing.Size(371, 46)
-        Me.TopLeftEditItem.TextSize = New System.Drawing.Size(0, 0)
-        Me.TopLeftEditItem.TextVisible = False
+        Me.HostEditItem.Control = Me.HostEdit
+        Me.HostEditItem.Location = New System.Drawing.Point(0, 0)
+        Me.HostEditItem.Name = "qEmail"
+        Me.HostEditItem.Size = New System.Drawing.Size(371, 46)
+        Me.HostEditItem.TextSize = New System.Drawing.Size(0, 0)
+        Me.HostEditItem.TextVisible = False
         '
-        'TopRightEditItem
+        'PortEditItem
         '
-        Me.TopRightEditItem.Control = Me.TopRightEdit
-        Me.TopRightEditItem.Location = New System.Drawing.Point(371, 0)
-        Me.TopRightEditItem.Name = "qDb_Porta"
-        Me.TopRightEditItem.Size = New System.Drawing.Size(372, 46)
-        Me.TopRightEditItem.TextSize = New System.Drawing.Size(0, 0)
-        Me.TopRightEditItem.TextVisible = False
+        Me.PortEditItem.Control = Me.PortEdit
+        Me.PortEditItem.Location = New System.Drawing.Point(371, 0)
+        Me.PortEditItem.Name = "qDb_Porta"
+        Me.PortEditItem.Size = New System.Drawing.Size(372, 46)
+        Me.PortEditItem.TextSize = New System.Drawing.Size(0, 0)
+        Me.PortEditItem.TextVisible = False
         '
-        'WideEditItem
+        'DatabaseEditItem
         '
-        Me.WideEditItem.Control = Me.WideEdit
-        Me.WideEditItem.Location = New System.Drawing.Point(0, 46)
-        Me.WideEditItem.Name = "qDb_Host"
-        Me.WideEditItem.Size = New System.Drawing.Size(743, 46)
-        Me.WideEditItem.TextSize = New System.Drawing.Size(0, 0)
-        Me.WideEditItem.TextVisible = False
+        Me.DatabaseEditItem.Control = Me.DatabaseEdit
+        Me.DatabaseEditItem.Location = New System.Drawing.Point(0, 46)
+        Me.DatabaseEditItem.Name = "qDb_Host"
+        Me.DatabaseEditItem.Size = New System.Drawing.Size(743, 46)
+        Me.DatabaseEditItem.TextSize = New System.Drawing.Size(0, 0)
+        Me.DatabaseEditItem.TextVisible = False
         '
         'RememberCheckItem
         '
@@ -666,9 +666,9 @@ Partial Class ErrorReportForm
         CType(Me.HeaderLabelItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DescriptionLabelItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.InstructionLabelItem, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TopLeftEdit.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TopRightEdit.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.WideEdit.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.HostEdit.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PortEdit.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DatabaseEdit.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.chkAdvancedMode.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.edtErrorMessage.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.MainTabs, System.ComponentModel.ISupportInitialize).EndInit()
@@ -679,9 +679,9 @@ Partial Class ErrorReportForm
         CType(Me.DetailsLayout, System.ComponentModel.ISupportInitialize).EndInit()
         Me.DetailsLayout.ResumeLayout(False)
         CType(Me.DetailsRootGroup, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TopLeftEditItem, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TopRightEditItem, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.WideEditItem, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.HostEditItem, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PortEditItem, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DatabaseEditItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RememberCheckItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DetailsMemoItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ResultLayout, System.ComponentModel.ISupportInitialize).EndInit()
@@ -716,17 +716,17 @@ Partial Class ErrorReportForm
     Friend WithEvents DescriptionLabelItem As DevExpress.XtraLayout.SimpleLabelItem
     Friend WithEvents InstructionLabelItem As DevExpress.XtraLayout.SimpleLabelItem
     Private WithEvents chkAdvancedMode As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents WideEdit As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TopRightEdit As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents TopLeftEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents DatabaseEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PortEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents HostEdit As DevExpress.XtraEditors.TextEdit
     Private WithEvents edtErrorMessage As DevExpress.XtraEditors.MemoEdit
     Friend WithEvents MainTabs As DevExpress.XtraTab.XtraTabControl
     Friend WithEvents DetailsTabPage As DevExpress.XtraTab.XtraTabPage
     Friend WithEvents DetailsLayout As DevExpress.XtraLayout.LayoutControl
     Friend WithEvents DetailsRootGroup As DevExpress.XtraLayout.LayoutControlGroup
-    Friend WithEvents TopLeftEditItem As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents TopRightEditItem As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents WideEditItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents HostEditItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PortEditItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents DatabaseEditItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents RememberCheckItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents DetailsMemoItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents ResultTabPage As DevExpress.XtraTab.XtraTabPage

@@ -33,24 +33,24 @@ Public NotInheritable Class ErrorReportForm
         Dim d As Dictionary(Of String, String) = RegistryStore.LoadSettings(pclsError.applicationTitle)
         If d IsNot Nothing Then
             chkAdvancedMode.Checked = True
-            Try : TopLeftEdit.Text = d("Database") : Catch : TopLeftEdit.EditValue = Nothing : End Try
-            Try : TopRightEdit.Text = d("DbServer") : Catch : TopRightEdit.EditValue = Nothing : End Try
-            Try : WideEdit.Text = d("DbName") : Catch : WideEdit.EditValue = Nothing : End Try
+            Try : HostEdit.Text = d("Database") : Catch : HostEdit.EditValue = Nothing : End Try
+            Try : PortEdit.Text = d("DbServer") : Catch : PortEdit.EditValue = Nothing : End Try
+            Try : DatabaseEdit.Text = d("DbName") : Catch : DatabaseEdit.EditValue = Nothing : End Try
         End If
     End Sub
 
     Private Sub SaveInput()
         If pclsError IsNot Nothing Then
             Dim d As New Dictionary(Of String, String)
-            d.Add("Database", TopLeftEdit.Text)
-            d.Add("DbServer", TopRightEdit.Text)
-            d.Add("DbName", WideEdit.Text)
+            d.Add("Database", HostEdit.Text)
+            d.Add("DbServer", PortEdit.Text)
+            d.Add("DbName", DatabaseEdit.Text)
             RegistryStore.SaveSettings(pclsError.applicationTitle, d)
         End If
     End Sub
 
     Private Sub ErrorReportForm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        TopLeftEdit.Focus()
+        HostEdit.Focus()
     End Sub
 
     Private Sub SendButton_Click(sender As Object, e As EventArgs) Handles SendButton.Click
@@ -67,7 +67,7 @@ Public NotInheritable Class ErrorReportForm
         pclsError.iid = String.Empty
         pclsError.limeAppId = LicenseManager.GetProductId()
         pclsError.pKey = LicenseManager.GetStoredKey()
-        Dim s As String = pclsError.sendError(TopLeftEdit.Text, TopRightEdit.Text, WideEdit.Text, edtErrorMessage.Text)
+        Dim s As String = pclsError.sendError(HostEdit.Text, PortEdit.Text, DatabaseEdit.Text, edtErrorMessage.Text)
         If Not String.IsNullOrEmpty(s) Then
 
             ResultEdit.Text = s

@@ -22,7 +22,7 @@ Public Class ErrorReportTests
         If Directory.Exists(pickup) Then Directory.Delete(pickup, True)
         Using form As New ErrorReportForm("Prova invio", New InvalidOperationException("guasto"))
             form.Show()
-            form.TopLeftEdit.Text = "negozio"
+            form.HostEdit.Text = "127.0.0.1"
             form.Controls.Find("edtErrorMessage", True).Single().Text = "stavo leggendo un codice"
             form.SendButton.PerformClick()
             Assert.Equal("supporto@example.com", form.ResultEdit.Text)
@@ -40,17 +40,17 @@ Public Class ErrorReportTests
         Using closer As New DialogCloser(Sub(f)
                                              Dim report As ErrorReportForm = CType(f, ErrorReportForm)
                                              CType(report.Controls.Find("chkAdvancedMode", True).Single(), CheckBox).Checked = True
-                                             report.TopLeftEdit.Text = "negozio"
-                                             report.TopRightEdit.Text = "127.0.0.1"
-                                             report.WideEdit.Text = "synotro"
+                                             report.HostEdit.Text = "127.0.0.1"
+                                             report.PortEdit.Text = "5432"
+                                             report.DatabaseEdit.Text = "synotro"
                                              report.SendButton.PerformClick()
                                          End Sub)
             Dim sentTo As String = handler.handleError(True)
             Assert.True(sentTo = "supporto@example.com", closer.Texts())
         End Using
         Dim saved As Dictionary(Of String, String) = RegistryStore.LoadSettings(handler.applicationTitle)
-        Assert.Equal("negozio", saved("Database"))
-        Assert.Equal("127.0.0.1", saved("DbServer"))
+        Assert.Equal("127.0.0.1", saved("Database"))
+        Assert.Equal("5432", saved("DbServer"))
         Assert.Equal("synotro", saved("DbName"))
     End Sub
 
