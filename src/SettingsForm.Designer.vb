@@ -33,10 +33,10 @@ Partial Class SettingsForm
     Me.TrialLabelItem = New DevExpress.XtraLayout.LayoutControlItem()
     Me.TrailingSpacer = New DevExpress.XtraLayout.EmptySpaceItem()
     Me.StaffCountButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
-    Me.FeatureComboBox = New DevExpress.XtraEditors.CheckedComboBoxEdit()
-    Me.CheckButton = New DevExpress.XtraEditors.SimpleButton()
-    Me.ResetButton = New DevExpress.XtraEditors.SimpleButton()
-    Me.ConfigButton = New DevExpress.XtraEditors.SimpleButton()
+    Me.WebOrderStatesComboBox = New DevExpress.XtraEditors.CheckedComboBoxEdit()
+    Me.DeactivateButton = New DevExpress.XtraEditors.SimpleButton()
+    Me.LicenseStatusButton = New DevExpress.XtraEditors.SimpleButton()
+    Me.KeyEntryButton = New DevExpress.XtraEditors.SimpleButton()
     Me.StartupToggle = New DevExpress.XtraEditors.ToggleSwitch()
     Me.PortSpin = New DevExpress.XtraEditors.SpinEdit()
     Me.IpAddressEdit = New DevExpress.XtraEditors.TextEdit()
@@ -49,10 +49,10 @@ Partial Class SettingsForm
     Me.LayoutControlItem3 = New DevExpress.XtraLayout.LayoutControlItem()
     Me.StartupItem = New DevExpress.XtraLayout.LayoutControlItem()
     Me.NoticeItem = New DevExpress.XtraLayout.SimpleLabelItem()
-    Me.ResetButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
+    Me.LicenseStatusButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
     Me.LayoutControlItem7 = New DevExpress.XtraLayout.LayoutControlItem()
-    Me.ConfigButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
-    Me.FeatureComboItem = New DevExpress.XtraLayout.LayoutControlItem()
+    Me.KeyEntryButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
+    Me.WebOrderStatesItem = New DevExpress.XtraLayout.LayoutControlItem()
     Me.FooterSpacer = New DevExpress.XtraLayout.EmptySpaceItem()
     CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).BeginInit()
     Me.LayoutControl1.SuspendLayout()
@@ -65,7 +65,7 @@ Partial Class SettingsForm
     CType(Me.TrialLabelItem, System.ComponentModel.ISupportInitialize).BeginInit()
     CType(Me.TrailingSpacer, System.ComponentModel.ISupportInitialize).BeginInit()
     CType(Me.StaffCountButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
-    CType(Me.FeatureComboBox.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.WebOrderStatesComboBox.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
     CType(Me.StartupToggle.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
     CType(Me.PortSpin.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
     CType(Me.IpAddressEdit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -76,22 +76,22 @@ Partial Class SettingsForm
     CType(Me.LayoutControlItem3, System.ComponentModel.ISupportInitialize).BeginInit()
     CType(Me.StartupItem, System.ComponentModel.ISupportInitialize).BeginInit()
     CType(Me.NoticeItem, System.ComponentModel.ISupportInitialize).BeginInit()
-    CType(Me.ResetButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.LicenseStatusButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
     CType(Me.LayoutControlItem7, System.ComponentModel.ISupportInitialize).BeginInit()
-    CType(Me.ConfigButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
-    CType(Me.FeatureComboItem, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.KeyEntryButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.WebOrderStatesItem, System.ComponentModel.ISupportInitialize).BeginInit()
     CType(Me.FooterSpacer, System.ComponentModel.ISupportInitialize).BeginInit()
     Me.SuspendLayout()
     '
     'LayoutControl1
     '
     Me.LayoutControl1.Controls.Add(Me.StaffCountButton)
-    Me.LayoutControl1.Controls.Add(Me.FeatureComboBox)
+    Me.LayoutControl1.Controls.Add(Me.WebOrderStatesComboBox)
     Me.LayoutControl1.Controls.Add(Me.TrialLabel)
     Me.LayoutControl1.Controls.Add(Me.StatusLabel)
-    Me.LayoutControl1.Controls.Add(Me.CheckButton)
-    Me.LayoutControl1.Controls.Add(Me.ResetButton)
-    Me.LayoutControl1.Controls.Add(Me.ConfigButton)
+    Me.LayoutControl1.Controls.Add(Me.DeactivateButton)
+    Me.LayoutControl1.Controls.Add(Me.LicenseStatusButton)
+    Me.LayoutControl1.Controls.Add(Me.KeyEntryButton)
     Me.LayoutControl1.Controls.Add(Me.StartupToggle)
     Me.LayoutControl1.Controls.Add(Me.PortSpin)
     Me.LayoutControl1.Controls.Add(Me.IpAddressEdit)
@@ -147,7 +147,7 @@ Partial Class SettingsForm
     '
     Me.RootGroup.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
     Me.RootGroup.GroupBordersVisible = False
-    Me.RootGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.TitleItem, Me.IpAddressItem, Me.PortItem, Me.CancelButtonItem, Me.LayoutControlItem3, Me.StartupItem, Me.NoticeItem, Me.ResetButtonItem, Me.LeftSpacer, Me.LayoutControlItem7, Me.BottomSpacer, Me.ConfigButtonItem, Me.MiddleSpacer, Me.RightSpacer, Me.StatusItem, Me.TrialLabelItem, Me.TrailingSpacer, Me.FeatureComboItem, Me.StaffCountButtonItem, Me.FooterSpacer})
+    Me.RootGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.TitleItem, Me.IpAddressItem, Me.PortItem, Me.CancelButtonItem, Me.LayoutControlItem3, Me.StartupItem, Me.NoticeItem, Me.LicenseStatusButtonItem, Me.LeftSpacer, Me.LayoutControlItem7, Me.BottomSpacer, Me.KeyEntryButtonItem, Me.MiddleSpacer, Me.RightSpacer, Me.StatusItem, Me.TrialLabelItem, Me.TrailingSpacer, Me.WebOrderStatesItem, Me.StaffCountButtonItem, Me.FooterSpacer})
     Me.RootGroup.Name = "LayoutControlGroup1"
     Me.RootGroup.Size = New System.Drawing.Size(704, 472)
     Me.RootGroup.TextVisible = False
@@ -206,46 +206,46 @@ Partial Class SettingsForm
     Me.StaffCountButtonItem.Size = New System.Drawing.Size(684, 40)
     Me.StaffCountButtonItem.TextVisible = False
     '
-    'FeatureComboBox
+    'WebOrderStatesComboBox
     '
-    Me.FeatureComboBox.EditValue = "0"
-    Me.FeatureComboBox.Location = New System.Drawing.Point(132, 102)
-    Me.FeatureComboBox.Name = "bsDittaAutomatica"
-    Me.FeatureComboBox.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-    Me.FeatureComboBox.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.CheckedListBoxItem() {New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(0S, Short), "Listino Prezzo 1", System.Windows.Forms.CheckState.Checked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(1S, Short), "Listino Prezzo 2"), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(2S, Short), "Listino Prezzo 3", System.Windows.Forms.CheckState.Checked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(3S, Short), "Listino Prezzo 4"), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(4S, Short), "Listino Prezzo 5"), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(5S, Short), "Listino Prezzo 6"), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(6S, Short), "Listino Prezzo 7")})
-    Me.FeatureComboBox.Size = New System.Drawing.Size(560, 24)
-    Me.FeatureComboBox.StyleController = Me.LayoutControl1
-    Me.FeatureComboBox.TabIndex = 19
+    Me.WebOrderStatesComboBox.EditValue = "0"
+    Me.WebOrderStatesComboBox.Location = New System.Drawing.Point(132, 102)
+    Me.WebOrderStatesComboBox.Name = "bsDittaAutomatica"
+    Me.WebOrderStatesComboBox.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+    Me.WebOrderStatesComboBox.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.CheckedListBoxItem() {New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(0S, Short), "Listino Prezzo 1", System.Windows.Forms.CheckState.Checked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(1S, Short), "Listino Prezzo 2"), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(2S, Short), "Listino Prezzo 3", System.Windows.Forms.CheckState.Checked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(3S, Short), "Listino Prezzo 4"), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(4S, Short), "Listino Prezzo 5"), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(5S, Short), "Listino Prezzo 6"), New DevExpress.XtraEditors.Controls.CheckedListBoxItem(CType(6S, Short), "Listino Prezzo 7")})
+    Me.WebOrderStatesComboBox.Size = New System.Drawing.Size(560, 24)
+    Me.WebOrderStatesComboBox.StyleController = Me.LayoutControl1
+    Me.WebOrderStatesComboBox.TabIndex = 19
     '
-    'CheckButton
+    'DeactivateButton
     '
-    Me.CheckButton.ImageOptions.Image = Icons.export_16x16
-    Me.CheckButton.Location = New System.Drawing.Point(389, 295)
-    Me.CheckButton.Name = "btnExportSuperStaff"
-    Me.CheckButton.Size = New System.Drawing.Size(303, 36)
-    Me.CheckButton.StyleController = Me.LayoutControl1
-    Me.CheckButton.TabIndex = 18
-    Me.CheckButton.Text = "EXPORT SUPERSTAFF"
+    Me.DeactivateButton.ImageOptions.Image = Icons.export_16x16
+    Me.DeactivateButton.Location = New System.Drawing.Point(389, 295)
+    Me.DeactivateButton.Name = "btnExportSuperStaff"
+    Me.DeactivateButton.Size = New System.Drawing.Size(303, 36)
+    Me.DeactivateButton.StyleController = Me.LayoutControl1
+    Me.DeactivateButton.TabIndex = 18
+    Me.DeactivateButton.Text = "EXPORT SUPERSTAFF"
     '
-    'ResetButton
+    'LicenseStatusButton
     '
-    Me.ResetButton.ImageOptions.Image = Icons.import_16x16
-    Me.ResetButton.Location = New System.Drawing.Point(389, 245)
-    Me.ResetButton.Name = "SimpleButton2"
-    Me.ResetButton.Size = New System.Drawing.Size(303, 36)
-    Me.ResetButton.StyleController = Me.LayoutControl1
-    Me.ResetButton.TabIndex = 17
-    Me.ResetButton.Text = "IMPORT SUPERSTAFF"
+    Me.LicenseStatusButton.ImageOptions.Image = Icons.import_16x16
+    Me.LicenseStatusButton.Location = New System.Drawing.Point(389, 245)
+    Me.LicenseStatusButton.Name = "SimpleButton2"
+    Me.LicenseStatusButton.Size = New System.Drawing.Size(303, 36)
+    Me.LicenseStatusButton.StyleController = Me.LayoutControl1
+    Me.LicenseStatusButton.TabIndex = 17
+    Me.LicenseStatusButton.Text = "IMPORT SUPERSTAFF"
     '
-    'ConfigButton
+    'KeyEntryButton
     '
-    Me.ConfigButton.ImageOptions.Image = Icons.price_16x16
-    Me.ConfigButton.Location = New System.Drawing.Point(12, 245)
-    Me.ConfigButton.Name = "cmbListino"
-    Me.ConfigButton.Size = New System.Drawing.Size(310, 36)
-    Me.ConfigButton.StyleController = Me.LayoutControl1
-    Me.ConfigButton.TabIndex = 14
-    Me.ConfigButton.Text = "LISTINOI PREZZO"
+    Me.KeyEntryButton.ImageOptions.Image = Icons.price_16x16
+    Me.KeyEntryButton.Location = New System.Drawing.Point(12, 245)
+    Me.KeyEntryButton.Name = "cmbListino"
+    Me.KeyEntryButton.Size = New System.Drawing.Size(310, 36)
+    Me.KeyEntryButton.StyleController = Me.LayoutControl1
+    Me.KeyEntryButton.TabIndex = 14
+    Me.KeyEntryButton.Text = "LISTINOI PREZZO"
     '
     'StartupToggle
     '
@@ -376,38 +376,38 @@ Partial Class SettingsForm
     Me.NoticeItem.Text = "Attenzione ... Attenzione!"
     Me.NoticeItem.TextSize = New System.Drawing.Size(108, 32)
     '
-    'ResetButtonItem
+    'LicenseStatusButtonItem
     '
-    Me.ResetButtonItem.Control = Me.ResetButton
-    Me.ResetButtonItem.Location = New System.Drawing.Point(377, 233)
-    Me.ResetButtonItem.Name = "PortaItem"
-    Me.ResetButtonItem.Size = New System.Drawing.Size(307, 40)
-    Me.ResetButtonItem.TextVisible = False
+    Me.LicenseStatusButtonItem.Control = Me.LicenseStatusButton
+    Me.LicenseStatusButtonItem.Location = New System.Drawing.Point(377, 233)
+    Me.LicenseStatusButtonItem.Name = "PortaItem"
+    Me.LicenseStatusButtonItem.Size = New System.Drawing.Size(307, 40)
+    Me.LicenseStatusButtonItem.TextVisible = False
     '
     'LayoutControlItem7
     '
-    Me.LayoutControlItem7.Control = Me.CheckButton
+    Me.LayoutControlItem7.Control = Me.DeactivateButton
     Me.LayoutControlItem7.Location = New System.Drawing.Point(377, 283)
     Me.LayoutControlItem7.Name = "LayoutControlItem7"
     Me.LayoutControlItem7.Size = New System.Drawing.Size(307, 40)
     Me.LayoutControlItem7.TextVisible = False
     '
-    'ConfigButtonItem
+    'KeyEntryButtonItem
     '
-    Me.ConfigButtonItem.Control = Me.ConfigButton
-    Me.ConfigButtonItem.Location = New System.Drawing.Point(0, 233)
-    Me.ConfigButtonItem.Name = "EnableWebLinkItem"
-    Me.ConfigButtonItem.Size = New System.Drawing.Size(314, 40)
-    Me.ConfigButtonItem.TextVisible = False
+    Me.KeyEntryButtonItem.Control = Me.KeyEntryButton
+    Me.KeyEntryButtonItem.Location = New System.Drawing.Point(0, 233)
+    Me.KeyEntryButtonItem.Name = "EnableWebLinkItem"
+    Me.KeyEntryButtonItem.Size = New System.Drawing.Size(314, 40)
+    Me.KeyEntryButtonItem.TextVisible = False
     '
-    'FeatureComboItem
+    'WebOrderStatesItem
     '
-    Me.FeatureComboItem.Control = Me.FeatureComboBox
-    Me.FeatureComboItem.Location = New System.Drawing.Point(0, 90)
-    Me.FeatureComboItem.Name = "FeatureComboItem"
-    Me.FeatureComboItem.Size = New System.Drawing.Size(684, 28)
-    Me.FeatureComboItem.Text = "Listino Prezzo"
-    Me.FeatureComboItem.TextSize = New System.Drawing.Size(108, 17)
+    Me.WebOrderStatesItem.Control = Me.WebOrderStatesComboBox
+    Me.WebOrderStatesItem.Location = New System.Drawing.Point(0, 90)
+    Me.WebOrderStatesItem.Name = "WebOrderStatesItem"
+    Me.WebOrderStatesItem.Size = New System.Drawing.Size(684, 28)
+    Me.WebOrderStatesItem.Text = "Listino Prezzo"
+    Me.WebOrderStatesItem.TextSize = New System.Drawing.Size(108, 17)
     '
     'FooterSpacer
     '
@@ -436,7 +436,7 @@ Partial Class SettingsForm
     CType(Me.TrialLabelItem, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.TrailingSpacer, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.StaffCountButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
-    CType(Me.FeatureComboBox.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.WebOrderStatesComboBox.Properties, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.StartupToggle.Properties, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.PortSpin.Properties, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.IpAddressEdit.Properties, System.ComponentModel.ISupportInitialize).EndInit()
@@ -447,10 +447,10 @@ Partial Class SettingsForm
     CType(Me.LayoutControlItem3, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.StartupItem, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.NoticeItem, System.ComponentModel.ISupportInitialize).EndInit()
-    CType(Me.ResetButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.LicenseStatusButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.LayoutControlItem7, System.ComponentModel.ISupportInitialize).EndInit()
-    CType(Me.ConfigButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
-    CType(Me.FeatureComboItem, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.KeyEntryButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.WebOrderStatesItem, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.FooterSpacer, System.ComponentModel.ISupportInitialize).EndInit()
     Me.ResumeLayout(False)
 
@@ -470,12 +470,12 @@ Partial Class SettingsForm
   Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
   Friend WithEvents StartupItem As DevExpress.XtraLayout.LayoutControlItem
   Friend WithEvents NoticeItem As DevExpress.XtraLayout.SimpleLabelItem
-  Friend WithEvents CheckButton As DevExpress.XtraEditors.SimpleButton
-  Friend WithEvents ResetButton As DevExpress.XtraEditors.SimpleButton
-  Friend WithEvents ConfigButton As DevExpress.XtraEditors.SimpleButton
-  Friend WithEvents ConfigButtonItem As DevExpress.XtraLayout.LayoutControlItem
+  Friend WithEvents DeactivateButton As DevExpress.XtraEditors.SimpleButton
+  Friend WithEvents LicenseStatusButton As DevExpress.XtraEditors.SimpleButton
+  Friend WithEvents KeyEntryButton As DevExpress.XtraEditors.SimpleButton
+  Friend WithEvents KeyEntryButtonItem As DevExpress.XtraLayout.LayoutControlItem
   Friend WithEvents RightSpacer As DevExpress.XtraLayout.EmptySpaceItem
-  Friend WithEvents ResetButtonItem As DevExpress.XtraLayout.LayoutControlItem
+  Friend WithEvents LicenseStatusButtonItem As DevExpress.XtraLayout.LayoutControlItem
   Friend WithEvents LeftSpacer As DevExpress.XtraLayout.EmptySpaceItem
   Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
   Friend WithEvents BottomSpacer As DevExpress.XtraLayout.EmptySpaceItem
@@ -484,8 +484,8 @@ Partial Class SettingsForm
   Friend WithEvents StatusItem As DevExpress.XtraLayout.LayoutControlItem
   Friend WithEvents TrialLabelItem As DevExpress.XtraLayout.LayoutControlItem
   Friend WithEvents TrailingSpacer As DevExpress.XtraLayout.EmptySpaceItem
-  Friend WithEvents FeatureComboBox As DevExpress.XtraEditors.CheckedComboBoxEdit
-  Friend WithEvents FeatureComboItem As DevExpress.XtraLayout.LayoutControlItem
+  Friend WithEvents WebOrderStatesComboBox As DevExpress.XtraEditors.CheckedComboBoxEdit
+  Friend WithEvents WebOrderStatesItem As DevExpress.XtraLayout.LayoutControlItem
   Friend WithEvents StaffCountButton As DevExpress.XtraEditors.SimpleButton
   Friend WithEvents StaffCountButtonItem As DevExpress.XtraLayout.LayoutControlItem
   Friend WithEvents FooterSpacer As DevExpress.XtraLayout.EmptySpaceItem

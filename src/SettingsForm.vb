@@ -21,10 +21,10 @@ Public NotInheritable Class SettingsForm
 
     PortSpin.EditValue = UserSettings.GetServerPort()
 
-    FeatureComboBox.EditValue = UserSettings.GetWebOrderStates()
+    WebOrderStatesComboBox.EditValue = UserSettings.GetWebOrderStates()
 
     ' Applies the loaded value so the check marks match it.
-    FeatureComboBox.RefreshEditValue()
+    WebOrderStatesComboBox.RefreshEditValue()
 
     LoadVersionInfo()
 
@@ -128,13 +128,13 @@ Public NotInheritable Class SettingsForm
     UserSettings.SetServerAddress(IpAddressEdit.Text)
     UserSettings.SetServerPort(Convert.ToInt32(PortSpin.EditValue))
     UserSettings.SetAutoStart(StartupToggle.IsOn)
-    UserSettings.SetWebOrderStates(CStr(FeatureComboBox.EditValue))
+    UserSettings.SetWebOrderStates(CStr(WebOrderStatesComboBox.EditValue))
 
     ' Setting the result closes the dialog, but only after all four values are saved.
     Me.DialogResult = DialogResult.OK
   End Sub
 
-  Private Sub CheckButton_Click(sender As Object, e As EventArgs) Handles CheckButton.Click
+  Private Sub DeactivateButton_Click(sender As Object, e As EventArgs) Handles DeactivateButton.Click
     Try
       LicenseManager.DeactivateLicense()
       XtraMessageBox.Show("Licenza disattivata correttamente.", "Disattivazione licenza", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -147,11 +147,11 @@ Public NotInheritable Class SettingsForm
     End Try
   End Sub
 
-  Private Sub ResetButton_Click(sender As Object, e As EventArgs) Handles ResetButton.Click
+  Private Sub LicenseStatusButton_Click(sender As Object, e As EventArgs) Handles LicenseStatusButton.Click
     LicenseManager.ShowLicenseStatus()
   End Sub
 
-  Private Sub ConfigButton_Click(sender As Object, e As EventArgs) Handles ConfigButton.Click
+  Private Sub KeyEntryButton_Click(sender As Object, e As EventArgs) Handles KeyEntryButton.Click
     Using frmwin As New EntryForm
       frmwin.ShowDialog(Me)
     End Using

@@ -42,10 +42,10 @@ Public Class LicenceTests
             form.Show()
             Assert.Equal("0: Verifica licenza in corso...", form.TrialLabel.Text)
 
-            form.CheckButton.PerformClick()
+            form.DeactivateButton.PerformClick()
             Assert.Contains("Nessuna licenza attiva da disattivare.", closer.Texts())
 
-            form.ResetButton.PerformClick()
+            form.LicenseStatusButton.PerformClick()
             Assert.Contains("Stato: None", closer.Texts())
             Assert.Contains("Giorni di prova rimanenti: 0", closer.Texts())
         End Using

@@ -16,7 +16,7 @@ Public Class SettingsTests
             form.IpAddressEdit.Text = "127.0.0.1"
             form.PortSpin.EditValue = 1900
             form.StartupToggle.IsOn = False
-            form.FeatureComboBox.EditValue = "0, 2"
+            form.WebOrderStatesComboBox.EditValue = "0, 2"
             form.OkButton.PerformClick()
         End Using
         Assert.Equal("0, 2", UserSettings.GetWebOrderStates())
@@ -25,7 +25,7 @@ Public Class SettingsTests
             Assert.Equal("127.0.0.1", form.IpAddressEdit.Text)
             Assert.Equal(1900D, form.PortSpin.EditValue)
             Assert.False(form.StartupToggle.IsOn)
-            Assert.Equal("0, 2", form.FeatureComboBox.EditValue)
+            Assert.Equal("0, 2", form.WebOrderStatesComboBox.EditValue)
         End Using
     End Sub
 
