@@ -1,5 +1,5 @@
 ''' <summary>
-''' Request body made of a Verb, a Code and the User2 credentials.
+''' Request body made of a Verb, a Code and the user's credentials.
 ''' </summary>
 Friend NotInheritable Class RequestEnvelope
 
@@ -7,6 +7,6 @@ Friend NotInheritable Class RequestEnvelope
 
     Public Property Code As String
 
-    Public Property User As User2
+    Public Property User As UserCredentials
 
 End Class

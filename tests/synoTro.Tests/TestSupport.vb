@@ -135,7 +135,7 @@ Friend Module Reader
     End Function
 
     Friend Function AskText(port As Integer, verb As String, code As String, user As String, password As String) As String
-        Dim request As New RequestEnvelope With {.Verb = verb, .Code = code, .User = If(user Is Nothing, Nothing, New User2 With {.uName = user, .Password = password})}
+        Dim request As New RequestEnvelope With {.Verb = verb, .Code = code, .User = If(user Is Nothing, Nothing, New UserCredentials With {.uName = user, .Password = password})}
         Dim reply As Task(Of String) = Task.Run(Function() Exchange(port, JsonConvert.SerializeObject(request) & Res.DelEOT))
         PumpUntil(Function() reply.IsCompleted)
         If Not reply.IsCompleted Then Throw New TimeoutException(verb)

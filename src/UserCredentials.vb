@@ -1,7 +1,7 @@
 ''' <summary>
 ''' A plain name-and-password pair, carried as the User of a RequestEnvelope.
 ''' </summary>
-Public NotInheritable Class User2
+Public NotInheritable Class UserCredentials
 
     Public Property uName As String
 
